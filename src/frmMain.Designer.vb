@@ -277,6 +277,7 @@ Partial Class frmMain
         '
         Me.mnuTextSearch.Name = "mnuTextSearch"
         Me.mnuTextSearch.Size = New System.Drawing.Size(100, 39)
+        Me.mnuTextSearch.TextBox.MinimumSize = New System.Drawing.Size(100, 0)
         '
         'ToolStripSeparator4
         '
@@ -358,6 +359,7 @@ Partial Class frmMain
         '
         Me.ListView1.AllowColumnReorder = True
         Me.ListView1.CheckBoxes = True
+        Me.ListView1.ContextMenuStrip = Me.ContextMenuStrip1
         Me.ListView1.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.ColumnHeader1, Me.ColumnHeader2, Me.ColumnHeader3, Me.ColumnHeader4, Me.ColumnHeader5})
         Me.ListView1.Dock = System.Windows.Forms.DockStyle.Fill
         Me.ListView1.FullRowSelect = True

@@ -131,7 +131,7 @@ Public Class frmMain
         End If
     End Sub
 
-    Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
+    Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click, AusgewählteVerzeichnisseKopierenToolStripMenuItem.Click
         'Ausgewählte Verzeichnisse kopieren ...
         Dim str As New System.Collections.Specialized.StringCollection
         Dim i As Integer = 0
@@ -206,7 +206,7 @@ Public Class frmMain
 
     End Sub
 
-    Private Sub AlleAbwählenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AlleAbwählenToolStripMenuItem.Click
+    Private Sub AlleAbwählenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AlleAbwählenToolStripMenuItem.Click, AuswahlAufhebenToolStripMenuItem.Click
         'Auswahl aufheben
         Dim myItem As ListViewItem
         Me.lblStatus.Text = "Auswahl aufheben ..."
@@ -226,7 +226,7 @@ Public Class frmMain
         Me.pgbStatus.Visible = False
     End Sub
 
-    Private Sub AuswahlUmkehrenToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AuswahlUmkehrenToolStripMenuItem1.Click
+    Private Sub AuswahlUmkehrenToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AuswahlUmkehrenToolStripMenuItem1.Click, AuswahlUmkehrenToolStripMenuItem.Click
         'Auswahl umkehren
         Dim myItem As ListViewItem
         Me.lblStatus.Text = "Auswahl umkehren ..."
@@ -273,10 +273,10 @@ Public Class frmMain
             Else
                 ' The movie ID becomes the item key (ListViewItem.Name). The copy and selection
                 ' handlers use this key to map rows back to movies.
-                Me.ListView1.Items.Add(item.ID, item.Names(0), "")
-                Me.ListView1.Items.Item(item.ID).SubItems.Add(item.Year)
-                Me.ListView1.Items.Item(item.ID).SubItems.Add(item.Original)
-                Me.ListView1.Items.Item(item.ID).SubItems.Add(item.Country)
+                Me.ListView1.Items.Add(CStr(item.ID), item.Names(0), "")
+                Me.ListView1.Items.Item(CStr(item.ID)).SubItems.Add(item.Year)
+                Me.ListView1.Items.Item(CStr(item.ID)).SubItems.Add(item.Original)
+                Me.ListView1.Items.Item(CStr(item.ID)).SubItems.Add(item.Country)
             End If
 
         Next
