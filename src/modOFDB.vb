@@ -161,7 +161,7 @@ Module modOFDB
         Position = InStr(Download, "Herstellungsland:")
         StartLoc = GetXMLTag(Download, "b", "", "", 0, Position, 0)
         'Serach for the first occurence of the Country
-        Value = GetXMLTag((tmpDownload), "a", "*", "", 0, 0, 0)
+        Value = GetXMLTag(StartLoc, "a", "*", "", 0, 0, 0)
         Value2 = ""
         Counter = 0
         'Loop through all occurences of the Country
@@ -193,7 +193,7 @@ Module modOFDB
         'Get the Actors
         Position = InStr(Download, "Darsteller:")
         StartLoc = GetXMLTag(Download, "b", "", "", 0, Position, 0)
-        Value = GetXMLTag((tmpDownload), "a", "*", "", 0, 0, 0)
+        Value = GetXMLTag(StartLoc, "a", "*", "", 0, 0, 0)
         Value2 = ""
         Counter = 0
         Do While Value IsNot Nothing
@@ -210,7 +210,7 @@ Module modOFDB
         'Get the Genres
         Position = InStr(Download, "Genre(s):")
         StartLoc = GetXMLTag(Download, "b", "", "", 0, Position, 0)
-        Value = GetXMLTag((tmpDownload), "a", "*", "", 0, 0, 0)
+        Value = GetXMLTag(StartLoc, "a", "*", "", 0, 0, 0)
         Value2 = ""
         Counter = 0
         Do While Value IsNot Nothing
