@@ -59,8 +59,8 @@ Public Class frmAutoInformation
             If mov.State = 0 Or mov.State = 1 Then
                 ' The item key is the full path, which the next line and ListView1_DoubleClick use
                 ' to find the row and the movie again. The text is the part after the last
-                ' backslash: "D:\Filme\Alien" shows "Alien".
-                ListView1.Items.Add(mov.Path, Strings.Right(mov.Path, Len(mov.Path) - InStrRev(mov.Path, "\")), "")
+                ' path separator: "D:\Filme\Alien" shows "Alien".
+                ListView1.Items.Add(mov.Path, Strings.Right(mov.Path, Len(mov.Path) - InStrRev(mov.Path, IO.Path.DirectorySeparatorChar)), "")
                 ListView1.Items(mov.Path).SubItems.Add(mov.Path)
             End If
         Next
@@ -155,14 +155,14 @@ Public Class frmAutoInformation
     Function AutomaticMovieSearch(ByRef mov As MovieInfo) As Boolean
         Dim state As Boolean = True 'Gibt True zurüch, wenn es eindeutig ist.
 
-        lblStateTot.Text = "Movie Informationen herunterladen ... [" & Strings.Right(mov.Path, Len(mov.Path) - InStrRev(mov.Path, "\")) & "]"
+        lblStateTot.Text = "Movie Informationen herunterladen ... [" & Strings.Right(mov.Path, Len(mov.Path) - InStrRev(mov.Path, IO.Path.DirectorySeparatorChar)) & "]"
 
         pgbTot.Value += 1
         pgbStep.Value = 1
         lblStateStep.Text = "Vorbereitung ..."
         Application.DoEvents()
 
-        Dim path As String = Strings.Right(mov.Path, Len(mov.Path) - InStrRev(mov.Path, "\"))
+        Dim path As String = Strings.Right(mov.Path, Len(mov.Path) - InStrRev(mov.Path, IO.Path.DirectorySeparatorChar))
         Dim Search As String = prepareSearch(path)
 
         pgbStep.Value = 2
@@ -285,7 +285,7 @@ Public Class frmAutoInformation
 
         Dim sim As Object
         ' A candidate must score at least 70 to be kept. If none does, results ends up empty. A
-        ' result is added again for each further field that ties the maximum.
+        ' result is added once, even when several of its fields tie the maximum.
         Dim maxSimilarity As Long = 70
         Dim filtered As New Collection
         Dim result As String
@@ -309,7 +309,7 @@ Public Class frmAutoInformation
                     filtered = New Collection
                     maxSimilarity = sim
                     filtered.Add(orgResult)
-                ElseIf sim = maxSimilarity Then
+                ElseIf sim = maxSimilarity AndAlso (filtered.Count = 0 OrElse filtered(filtered.Count) <> orgResult) Then
                     ' Ober Dubel
                     filtered.Add(orgResult)
                 End If
@@ -459,8 +459,8 @@ Public Class frmAutoInformation
 
             ' The cover and the XML are written into the film folder. On the next run
             ' AutomaticSearch reads an *.xml found there instead of searching again.
-            pb.Image.Save(mov.Path & "\" & movid & ".jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
-            Dim sw As New StreamWriter(mov.Path & "\" & tmpMov.ID & ".xml", False)
+            pb.Image.Save(IO.Path.Combine(mov.Path, movid & ".jpg"), System.Drawing.Imaging.ImageFormat.Jpeg)
+            Dim sw As New StreamWriter(IO.Path.Combine(mov.Path, tmpMov.ID & ".xml"), False)
             WriteMovieInfo(sw, tmpMov)
             sw.Close()
             sw.Dispose()
@@ -623,7 +623,7 @@ Public Class frmAutoInformation
 
             ' Vorhyrgesuchten Such string benutzen
 
-            Dim tmpName As Object = Strings.Right(res.Path, Len(res.Path) - InStrRev(res.Path, "\"))
+            Dim tmpName As Object = Strings.Right(res.Path, Len(res.Path) - InStrRev(res.Path, IO.Path.DirectorySeparatorChar))
             Dim tmpSearch As Object = prepareSearch(tmpName)
             f.TextBox2.Text = tmpSearch
             f.Button1.Enabled = False

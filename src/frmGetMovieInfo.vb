@@ -34,6 +34,11 @@ Public Class frmGetMovieInfo
         End If
     End Sub
 
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+        ' Aus dem Menü wird der Dialog nicht modal geöffnet und schliesst sich nicht von selbst.
+        Me.Close()
+    End Sub
+
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
         ' Benutzer sucht das Verzeichnis selber
         FolderBrowserDialog1.Description = "Bitte geben Sie das Verzeichnis des Movies an."

@@ -23,8 +23,8 @@ Module modFunctions
         ret = Nothing
         tempstart = beginchar
         For i = 0 To Index
-            tempstart = InStr(tempstart + 1, strXML, "<" & name & ">") 'sucht in tempstart vorkommen des tags in strXML
             mynext = InStr(tempstart + 1, strXML, "<" & name & " ")
+            tempstart = InStr(tempstart + 1, strXML, "<" & name & ">") 'sucht in tempstart vorkommen des tags in strXML
             start = tempstart
             ' Takes whichever of "<name>" or "<name " occurs first.
             If (mynext < tempstart) And (mynext > 0) Or (tempstart = 0) Then start = mynext
