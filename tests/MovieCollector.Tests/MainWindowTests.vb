@@ -172,8 +172,10 @@ Public Class MainWindowTests
     End Sub
 
     Private Function PlayFirstMovie(ByVal player As String, ByVal folder As String) As List(Of String)
+        Dim vlc As String = "HKEY_LOCAL_MACHINE\SOFTWARE\VideoLAN\VLC"
+        Dim installed As Object = Registry.GetValue(vlc, "", Nothing)
         Registry.LocalMachine.DeleteSubKeyTree("SOFTWARE\VideoLAN", False)
-        If player IsNot Nothing Then Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\VideoLAN\VLC", "", player)
+        If player IsNot Nothing Then Registry.SetValue(vlc, "", player)
         Try
             main.ReplaceAndShow(WriteCollection(dir, "a.xml", Movie(1, "Alien", "Alien", folder)))
             main.ListView1.Items("1").Selected = True
@@ -183,6 +185,7 @@ Public Class MainWindowTests
             End Using
         Finally
             Registry.LocalMachine.DeleteSubKeyTree("SOFTWARE\VideoLAN", False)
+            If installed IsNot Nothing Then Registry.SetValue(vlc, "", installed)
         End Try
     End Function
 
