@@ -56,9 +56,9 @@ Public Class frmMain
             If myCount >= myMovies.Count Then Exit For
             Dim test As String
             test = myMovies.Item(myCount).ID
-            ' The row is looked up by its key, so this relies on every movie in myMovies having a
-            ' row under its ID.
-            If Me.ListView1.Items.Item(test).Checked = False Then
+            ' The row is looked up by its key. A movie without a row (hidden by a search) is not
+            ' checked, so it is removed too.
+            If Not Me.ListView1.Items.ContainsKey(test) OrElse Me.ListView1.Items.Item(test).Checked = False Then
                 myMovies.RemoveAt(myCount)
                 myCount = myCount - 1
             End If
@@ -326,7 +326,7 @@ Public Class frmMain
                 Process.Start(CStr(VLC), Chr(34) & Replace(CStr(path), Chr(34), "") & Chr(34))
             End If
         Catch ex As Exception
-
+            MsgBox("Das Movie konnte nicht abgespielt werden." & vbCrLf & ex.Message, MsgBoxStyle.Exclamation)
         End Try
     End Sub
 

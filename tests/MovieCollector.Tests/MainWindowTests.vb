@@ -98,6 +98,13 @@ Public Class MainWindowTests
         main.mnuNewCollectionFromSelection.PerformClick()
         Assert.Equal({1, 3}, Ids())
         Assert.Equal({"Alien", "Aliens - Die Rückkehr"}, Titles())
+
+        ' Movies hidden by a search have no row and are not kept.
+        LoadThree()
+        Search("aliens")
+        main.ListView1.Items("3").Checked = True
+        main.mnuNewCollectionFromSelection.PerformClick()
+        Assert.Equal({3}, Ids())
     End Sub
 
     <Fact>
