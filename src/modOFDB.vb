@@ -12,8 +12,8 @@ Module modOFDB
         'Returns: <Collection>: Returns a Collection which uses dynamic keys
         '                       Returns Empty Collection if no movie was found
         '*****************************************************************************************************
-        Dim searchURL As String = "http://www.ofdb.de/view.php?page=suchergebnis&SText=" & SearchStatement & "&Kat=All"
-        Dim searchPostdata As String = "SText=" & SearchStatement & "&Kat=Titel"
+        Dim searchURL As String = "http://www.ofdb.de/view.php?page=suchergebnis&SText=" & Uri.EscapeDataString(SearchStatement) & "&Kat=All"
+        Dim searchPostdata As String = "SText=" & Uri.EscapeDataString(SearchStatement) & "&Kat=Titel"
         Dim tmpList As New Collection
         Dim Download As String
         Dim Position As Integer = 0

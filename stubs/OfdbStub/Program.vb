@@ -44,7 +44,7 @@ Module Program
         Console.WriteLine(context.Request.HttpMethod & " " & url.ToString())
 
         If url.AbsolutePath = "/view.php" AndAlso query("page") = "suchergebnis" Then
-            ' SText comes from the URL: the POST body repeats it in ASCII, where umlauts are lost.
+            ' SText is read from the URL; the POST body repeats it.
             Send(context, SearchPage(If(query("SText"), "").Trim().ToLower()))
             Return
         End If

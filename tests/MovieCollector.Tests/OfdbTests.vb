@@ -33,6 +33,8 @@ Public Class OfdbTests
 
         GetNetMovieList("Zurück", list)
         Assert.Equal({"1007"}, Keys(list))
+        GetNetMovieList("Asterix & Obelix gegen", list)
+        Assert.Equal({"1009"}, Keys(list))
         Assert.Equal(0, GetNetMovieList("xyzzy", list).Count)
         Assert.Empty(list.Items)
     End Sub
