@@ -83,6 +83,10 @@ Public Class frmAutoInformation
         ' Rohinformationen in movs eintragen
         Dim dir As String
         Dim Dirs As System.Collections.ObjectModel.ReadOnlyCollection(Of String) = My.Computer.FileSystem.GetDirectories(TextBox1.Text)
+        If Dirs Is Nothing Then
+            MsgBox("Das Verzeichnis konnte nicht gefunden werden.", MsgBoxStyle.Exclamation)
+            Return False
+        End If
         pgbTot.Maximum = Dirs.Count
         pgbTot.Value = 0
         For Each dir In Dirs
@@ -216,7 +220,8 @@ Public Class frmAutoInformation
             If results.Count > 1 Then
                 ' Mehrere Ergebnisse
                 FilterToMaxSim(results, path)
-                mov.Tag = results
+                ' An empty filtered list keeps the candidates stored for the manual dialog.
+                If results.Count > 0 Then mov.Tag = results
 
                 If SaveResult(results, mov) Then Return state
                 FilterResults(results, path)
@@ -427,7 +432,8 @@ Public Class frmAutoInformation
 
     'Setzt ein Film der einzigen Suchanfrage Resultaten
     Public Function SaveResult(ByRef results As Collection, ByRef mov As MovieInfo) As Boolean
-        On Error Resume Next
+        ' A failed download or save returns False, so the film is not counted as identified.
+        On Error GoTo SaveFailed
         If results.Count = 1 Then
             lblStateStep.Text = "Movie Informationen herunterladen ..."
             pgbStep.Value = 3
@@ -442,7 +448,6 @@ Public Class frmAutoInformation
             Dim tmpMov As MovieInfo
             tmpMov = GetMovieInfoByID(movid)
             tmpMov.Path = mov.Path
-            mov = tmpMov
 
             lblStateStep.Text = "Cover herunterladen ..."
 
@@ -465,13 +470,18 @@ Public Class frmAutoInformation
             sw.Close()
             sw.Dispose()
 
+            pb.Dispose()
             pb = Nothing
             sw = Nothing
+            ' The caller's movie is replaced only once everything is saved.
+            mov = tmpMov
             mov.State = 100
             Return True
         Else
             Return False
         End If
+SaveFailed:
+        Return False
     End Function
 
     ' Filtert die Ergebnisse nach der grösste Wortübereinstimmung
@@ -502,12 +512,13 @@ Public Class frmAutoInformation
     Function prepareSearch(ByVal search As String) As String
         search = search.ToLower
 
-        ' Replace works anywhere in the text, not only at the start. It runs before "_" and "."
-        ' turn into spaces, so " german " is only removed when already surrounded by spaces.
-        search = Replace(search, "hdtv_", "") 'Auch einmal weg damit
-        search = Replace(search, "ge_", "") ' Auch einmal weg damit
-        search = Replace(search, "en_", "") 'Auch einmal weg damit
-        search = Replace(search, "dvd_", "") 'Auch einmal weg damit
+        ' The tags are removed only as whole words, so "golden_" keeps its "en_". This runs before
+        ' "_" and "." turn into spaces, so " german " is only removed when already surrounded by
+        ' spaces.
+        search = Regex.Replace(search, "(?<![\p{L}\d])hdtv_", "") 'Auch einmal weg damit
+        search = Regex.Replace(search, "(?<![\p{L}\d])ge_", "") ' Auch einmal weg damit
+        search = Regex.Replace(search, "(?<![\p{L}\d])en_", "") 'Auch einmal weg damit
+        search = Regex.Replace(search, "(?<![\p{L}\d])dvd_", "") 'Auch einmal weg damit
         search = Replace(search, " german ", "") ' Auch einmal weg damit
         ' Umlaute:
         search = Replace(search, "ae", "ä")
@@ -647,8 +658,9 @@ Public Class frmAutoInformation
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
 
         FolderBrowserDialog1.Description = "Bitte geben Sie das Verzeichnis an, in welchem ihre Movies gespeichert sind."
-        FolderBrowserDialog1.ShowDialog(Me)
-        TextBox1.Text = FolderBrowserDialog1.SelectedPath
+        If FolderBrowserDialog1.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
+            TextBox1.Text = FolderBrowserDialog1.SelectedPath
+        End If
 
     End Sub
 

@@ -76,6 +76,7 @@ Public Class frmGetMovieInfo
             WriteMovieInfo(sw, mov)
             sw.Close()
             sw.Dispose()
+            pb.Dispose()
         Catch ex As Exception
             lblStatus.Text = "Speichern fehlgeschlagen: " & ex.Message
             Exit Sub

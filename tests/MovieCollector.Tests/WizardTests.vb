@@ -63,13 +63,14 @@ Public Class WizardTests
         wizard.TextBox1.Text = dir
         wizard.Button1.PerformClick()
 
-        For Each pick In {New With {.Row = star, .Search = "star", .Id = "1005"}, New With {.Row = xyzzy, .Search = "xyzzy", .Id = "1008"}}
+        For Each pick In {New With {.Row = star, .Search = "star", .Id = "1005", .Found = {"1005", "1006"}}, New With {.Row = xyzzy, .Search = "xyzzy", .Id = "1008", .Found = New String() {}}}
             wizard.ListView1.Items(pick.Row).Selected = True
             Using New DialogAnswerer(Sub(f)
                                          Dim dialog As frmGetMovieInfo = f
                                          Assert.True(dialog.Panel2.Visible)
                                          Assert.Equal({1, pick.Row, pick.Search}, {dialog.tabIndex, dialog.TextBox1.Text, dialog.TextBox2.Text})
                                          Assert.False(dialog.Button1.Enabled)
+                                         Assert.Equal(pick.Found, dialog.ListView1.Items.Cast(Of ListViewItem)().Select(Function(i) i.Name))
                                          If pick.Id = "1008" Then dialog.TextBox2.Text = "boot"
                                          dialog.Button5.PerformClick()
                                          dialog.ListView1.Items(pick.Id).Selected = True
@@ -85,10 +86,20 @@ Public Class WizardTests
     End Sub
 
     <Fact>
+    Sub SaveResultFailsAndKeepsTheMovieWhenTheDownloadFails()
+        Dim mov As New MovieInfo With {.Path = Folder("Unbekannt")}
+        Dim unknown As MovieInfo = mov
+        Assert.False(wizard.SaveResult(Results("9999¬Unbekannt¬ Unbekannt¬2000"), mov))
+        Assert.Same(unknown, mov)
+        Assert.Empty(IO.Directory.GetFiles(mov.Path))
+    End Sub
+
+    <Fact>
     Sub PrepareSearchCleansAFolderName()
         Assert.Equal("der pate 1972", wizard.prepareSearch("Der.Pate.1972"))
         Assert.Equal("das boot  1981", wizard.prepareSearch("DVD_Das_Boot_(1981)"))
         Assert.Equal("zurück in die zukunft", wizard.prepareSearch("Zurueck_in_die_Zukunft"))
+        Assert.Equal("the golden compass", wizard.prepareSearch("The_Golden_Compass"))
     End Sub
 
     <Fact>
