@@ -88,7 +88,7 @@ Exit For
 myret = False
 Exit For
             End If
-            If i = UBound(mylist) And mylist(i) <> "" And tempstartpos + Len(mylist(i)) < Len(str1) Then
+            If i = UBound(mylist) And mylist(i) <> "" And tempstartpos + Len(mylist(i)) - 1 < Len(str1) Then
 myret = False
 End if
         Next
