@@ -1,7 +1,7 @@
 Imports Microsoft.Win32
 Imports MovieCollector
 
-' Jobs 1 to 12: the main window as the program builds it (its default instance).
+' The main window's commands, on the window as the program builds it (its default instance).
 Public Class MainWindowTests
     Implements IDisposable
 

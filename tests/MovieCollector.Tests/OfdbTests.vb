@@ -1,7 +1,8 @@
 Imports System.Collections.ObjectModel
 Imports MovieCollector
 
-' Jobs 13 and 14 and the OFDB parsing they rest on, through the OFDB stand-in.
+' The OFDB dialog, from the menu and from the command line, and the parsing it rests on,
+' through the OFDB stand-in.
 Public Class OfdbTests
     Implements IClassFixture(Of OfdbStandIn), IDisposable
 

@@ -1,6 +1,6 @@
 Imports MovieCollector
 
-' Job 15, the wizard for many movies, through the OFDB stand-in, and the rules it rests on.
+' The wizard for many movies, through the OFDB stand-in, and the rules it rests on.
 Public Class WizardTests
     Implements IClassFixture(Of OfdbStandIn), IDisposable
 
