@@ -132,7 +132,7 @@ Module modOFDB
         StartLoc = Right(StartLoc, Len(StartLoc) - Position - 7)
         StartLoc = Replace(StartLoc, "<br>", vbNewLine)
         'save it
-        tmpMovie.Descrtiption = ReplaceUml(StartLoc)
+        tmpMovie.Description = ReplaceUml(StartLoc)
 
 
         '**********************************************************************************************

@@ -3,11 +3,7 @@ Public Class MovieInfo
     <Xml.Serialization.XmlElement("id")> Public ID As Integer
     <Xml.Serialization.XmlArray("names"), Xml.Serialization.XmlArrayItem("name")> Public Names() As String
     <Xml.Serialization.XmlElement("original")> Public Original As String
-    ''' <summary>
-    ''' The saved element name comes from the attribute, so renaming this field keeps old files
-    ''' readable.
-    ''' </summary>
-    <Xml.Serialization.XmlElement("description")> Public Descrtiption As String
+    <Xml.Serialization.XmlElement("description")> Public Description As String
     <Xml.Serialization.XmlArrayItem("genre"), Xml.Serialization.XmlArray("genres")> Public Genres() As String
     <Xml.Serialization.XmlElement("country")> Public Country As String
     <Xml.Serialization.XmlElement("year")> Public Year As Integer

@@ -52,7 +52,7 @@ Public Class OfdbTests
         Assert.Equal({"Sigourney Weaver", "Tom Skerritt", "John Hurt"}, mov.Actors)
         Assert.Equal({"Horror", "Science-Fiction"}, mov.Genres)
         Assert.Equal("Der Frachter Nostromo empfaengt auf dem Heimweg ein Notsignal." & vbNewLine &
-                     "Die Crew landet auf einem fremden Planeten und bringt ungewollt ein toedliches Wesen an Bord.", mov.Descrtiption)
+                     "Die Crew landet auf einem fremden Planeten und bringt ungewollt ein toedliches Wesen an Bord.", mov.Description)
         Assert.Equal("http://www.ofdb.de/images/film/1001.jpg", mov.Cover)
     End Sub
 
