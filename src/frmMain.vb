@@ -13,11 +13,11 @@ Public Class frmMain
     Private mySortBy As Integer
     Public myMovies As New Collection(Of MovieInfo)
 
-    Private Sub ToolStripButton7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuExit.Click
+    Private Sub mnuExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuExit.Click
         Me.Close()
     End Sub
 
-    Private Sub mnuNewCollection_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuNewCollectionFromFiles.Click
+    Private Sub mnuNewCollectionFromFiles_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuNewCollectionFromFiles.Click
         'Neue Movie-Sammlung aus Files erstellen ...
         frmNewCollection.ShowDialog()
     End Sub
@@ -54,11 +54,11 @@ Public Class frmMain
         ' to disk.
         For myCount = 0 To myMovies.Count - 1
             If myCount >= myMovies.Count Then Exit For
-            Dim test As String
-            test = myMovies.Item(myCount).ID
+            Dim movieKey As String
+            movieKey = myMovies.Item(myCount).ID
             ' The row is looked up by its key. A movie without a row (hidden by a search) is not
             ' checked, so it is removed too.
-            If Not Me.ListView1.Items.ContainsKey(test) OrElse Me.ListView1.Items.Item(test).Checked = False Then
+            If Not Me.ListView1.Items.ContainsKey(movieKey) OrElse Me.ListView1.Items.Item(movieKey).Checked = False Then
                 myMovies.RemoveAt(myCount)
                 myCount = myCount - 1
             End If
@@ -133,24 +133,24 @@ Public Class frmMain
 
     Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click, AusgewählteVerzeichnisseKopierenToolStripMenuItem.Click
         'Ausgewählte Verzeichnisse kopieren ...
-        Dim str As New System.Collections.Specialized.StringCollection
+        Dim paths As New System.Collections.Specialized.StringCollection
         Dim i As Integer = 0
 
         lblStatus.Text = "Verzeichnisse werden gesucht ..."
         pgbStatus.Maximum = Me.ListView1.CheckedItems.Count
         pgbStatus.Visible = True
         'Movies nacheinander überprüfen
-        For Each ItemID As ListViewItem In Me.ListView1.CheckedItems
+        For Each checkedItem As ListViewItem In Me.ListView1.CheckedItems
             'Statusbalken aktualisieren
             pgbStatus.Value = i
             i += 1
             'Movie-Sammlung durchsuchen
             For Each myMovie As MovieInfo In myMovies
                 'Movie ausfindig machen
-                If myMovie.ID = ItemID.Name Then
+                If myMovie.ID = checkedItem.Name Then
                     'Path überprüfen
                     If Not (myMovie.Path = "" Or myMovie.Path Is Nothing) Then
-                        str.Add(myMovie.Path)
+                        paths.Add(myMovie.Path)
                         ' Only the first entry with a non-empty Path is used for each checked row.
                         ' Rows whose movie has no path add nothing.
                         Exit For
@@ -160,14 +160,14 @@ Public Class frmMain
         Next
         pgbStatus.Visible = False
         'Ausgabe daraus erstellen
-        If str.Count = 0 Then
+        If paths.Count = 0 Then
             MsgBox("Die Verzeichnisse konnten nicht kopiert werden." & vbCrLf & "Es wurden keine Movies ausgewählt.", MsgBoxStyle.Exclamation)
             lblStatus.Text = "Kopieren der Verzeichnisse fehlgeschlagen"
             Exit Sub
         End If
         'Daten in Zwischenablage kopieren ...
         My.Computer.Clipboard.Clear()
-        Clipboard.SetFileDropList(str)
+        Clipboard.SetFileDropList(paths)
         lblStatus.Text = "Verzeichnisse wurden in die Zwischenablage kopiert"
     End Sub
 
