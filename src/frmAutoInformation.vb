@@ -380,7 +380,7 @@ Public Class frmAutoInformation
     ' Bewertet 2 Textstrings. es wird hier nicht nur auf Gleichheit geprüft, soden auf die grösse der Gleichheit:
     ' die übereinstimmenden Zeichen am Anfang und am Ende werden gezählt und in bezug zur grössten Länge gesetzt.
     Function GetSimilarity(ByVal Text1, ByVal Text2) As Object
-        Dim pos1, cnt, similarity
+        Dim maxLen, cnt, similarity
         Dim cntPRE, cntPOST
         ' For containment, "matrix" within "the matrix" scores 100 / 10 * 6 = 60. An empty Text2
         ' is found at position 1 and scores 0.
@@ -417,12 +417,12 @@ Public Class frmAutoInformation
 
             cnt = cntPRE + cntPOST
 
-            pos1 = Len(Text1)
-            If Len(Text2) > pos1 Then pos1 = Len(Text2)
+            maxLen = Len(Text1)
+            If Len(Text2) > maxLen Then maxLen = Len(Text2)
 
             ' Prefix and suffix may overlap, so unequal texts can reach 100: "aba" against "abba"
             ' counts 2 + 2 of 4. "star wars" against "star trek" counts 5 of 9, about 56.
-            similarity = (100 / pos1) * cnt
+            similarity = (100 / maxLen) * cnt
 
         End If
 

@@ -20,7 +20,7 @@ Module modOFDB
         Dim StartLoc As String, EndLoc As String
         Dim tmpHref As String
         Dim errMovieCounter As Integer = 0
-        Dim MovieID As Object
+        Dim EntryParts As Object
 
 
         'Set the statuslabel
@@ -56,19 +56,19 @@ Module modOFDB
             tmpHref = Val(tmpHref)
 
             'Split the entry into its parts
-            MovieID = StartLoc.Split("</()".ToCharArray)
+            EntryParts = StartLoc.Split("</()".ToCharArray)
             'Get the Name of the Movie
             Dim tmpMovieName = Left(StartLoc, InStr(StartLoc, "<font size=""1"">") - 1)
 
             'Add the movie to the collection
-            tmpList.Add(tmpHref & "¬" & MovieID(0) & "¬" & MovieID(2) & "¬" & MovieID(5), tmpHref)
+            tmpList.Add(tmpHref & "¬" & EntryParts(0) & "¬" & EntryParts(2) & "¬" & EntryParts(5), tmpHref)
             'Fill the listview if it is given
             If ListView IsNot Nothing Then
                 ' Columns come from split parts 0, 2 and 5, so each entry must split into at least
                 ' six parts.
-                ListView.Items.Add(tmpHref, Trim(MovieID(0)), "")
-                ListView.Items(tmpHref).SubItems.Add(Trim(MovieID(2)))
-                ListView.Items(tmpHref).SubItems.Add(Trim(MovieID(5)))
+                ListView.Items.Add(tmpHref, Trim(EntryParts(0)), "")
+                ListView.Items(tmpHref).SubItems.Add(Trim(EntryParts(2)))
+                ListView.Items(tmpHref).SubItems.Add(Trim(EntryParts(5)))
                 'Add the ID to the listview
                 ListView.Items(tmpHref).SubItems.Add(tmpHref)
             End If
