@@ -19,9 +19,7 @@ Module Database
 		Dim mySerializer As New XmlSerializer(GetType(MovieInfo))
         Dim mySerializer2 As New XmlSerializer(GetType(Collections.ObjectModel.Collection(Of MovieInfo)))
 		Dim myData As MovieInfo
-        Dim myString As String
 
-        Dim counter As Integer = 0
         Dim myCollection As New Collections.ObjectModel.Collection(Of MovieInfo)
 
         Dim readerSettings As New XmlReaderSettings()
@@ -69,7 +67,6 @@ Module Database
 
 
     Public Sub AddMovieToCollection(ByRef movielist As Collections.ObjectModel.Collection(Of MovieInfo), ByRef mov As MovieInfo)
-        Dim index As Integer
         Dim i As Object
         Dim found As Boolean = False
         ' A match on ID leaves the list unchanged, so the first record with a given ID is kept and
@@ -77,7 +74,6 @@ Module Database
         For i = 0 To movielist.Count - 1
             If movielist(i).ID = mov.ID Then
                 found = True
-                index = i
                 Exit For
             End If
         Next

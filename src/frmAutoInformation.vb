@@ -74,7 +74,6 @@ Public Class frmAutoInformation
         On Error Resume Next
         AutomaticSearch = True
         Dim foundSbuDirXML As Integer = 0 ' Enthält die Anzahl der im XML gefundenen Movies
-        Dim cntMovsCount As Integer = 0
         lblStateTot.Text = "Laden der Verzeichnisse ..."
         pgbStep.Visible = False
         lblStateStep.Visible = False
@@ -140,7 +139,6 @@ Public Class frmAutoInformation
             If mov.ID = 0 Then
                 ' Wenn Daten vom XML geladen wurden, dann nicht neu laden.
                 Dim res As Boolean = AutomaticMovieSearch(mov)
-                If res = False Then cntMovsCount += 1
                 ' A single unclear film makes the result False, which opens the manual panel.
                 AutomaticSearch = AutomaticSearch And res
                 Application.DoEvents()
@@ -244,14 +242,11 @@ Public Class frmAutoInformation
     ' Liefert die Ergebnisse, welche am mehrsten mit dem Suchstring übereinstimmmen
     ' unbrükischtig von ihrer reihenfolge
     Function FilterToBestResult(ByRef Results As Collection, ByVal search As String) As Collection
-        Dim similarity, sim As Object
+        Dim sim As Object
         Dim maxSimilarity As Long = 0
         FilterToBestResult = New Collection
         Dim result As String
         For Each result In Results
-            similarity = Replace(result, ",", Nothing)
-            similarity = Replace(result, ":", Nothing)
-            similarity = Replace(result, ";", Nothing)
             Dim tSim As Long = 0
             Dim tSimCount As Integer = 0
             For Each w1 As String In Split(result, " ")
@@ -305,8 +300,6 @@ Public Class frmAutoInformation
             For Each str In Split(result, "¬")
                 str = prepareSearch(str)
 
-                sim = GetSimilarity(path, str)
-
                 sim = MaxSim(path, str)
 
                 If sim > maxSimilarity Then
@@ -354,7 +347,6 @@ Public Class frmAutoInformation
     ' Jedes Wort wird nach seiner Länge gewichtet.
 
     Function GetUnorderedSimilarity(ByVal text1, ByVal text2)
-        Dim result As Object
         ' Hier wird ein vergleich hergestellt.
         Dim text1_words() As String = Split(text1, " ")
         Dim text2_words() As String = Split(text2, " ")
@@ -372,8 +364,7 @@ Public Class frmAutoInformation
             allLen += Len(word1)
         Next
 
-        result = allSim / allLen
-        Return result
+        Return allSim / allLen
 
     End Function
 
@@ -441,10 +432,9 @@ Public Class frmAutoInformation
             ' 99 marks a started download. 100 marks saved details, the same value given to
             ' folders loaded from XML.
             mov.State = 99
-            Dim movid As Integer = 0
             ' Results are VB Collections with base 1. Val reads the leading digits of the entry,
             ' so "12345¬..." gives 12345.
-            movid = Val(results(1))
+            Dim movid As Integer = Val(results(1))
             Dim tmpMov As MovieInfo
             tmpMov = GetMovieInfoByID(movid)
             tmpMov.Path = mov.Path
@@ -635,8 +625,7 @@ SaveFailed:
             ' Vorhyrgesuchten Such string benutzen
 
             Dim tmpName As Object = Strings.Right(res.Path, Len(res.Path) - InStrRev(res.Path, IO.Path.DirectorySeparatorChar))
-            Dim tmpSearch As Object = prepareSearch(tmpName)
-            f.TextBox2.Text = tmpSearch
+            f.TextBox2.Text = prepareSearch(tmpName)
             f.Button1.Enabled = False
             ' Only an OK result removes the row. After the last row the wizard closes.
             If f.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then

@@ -17,8 +17,7 @@ Module modDownloader
         ' The body is decoded with the system ANSI code page, whatever charset the server
         ' declares.
         Dim r As New IO.StreamReader(res.GetResponseStream, System.Text.Encoding.Default)
-        Dim ret As String = r.ReadToEnd
-        Return ret
+        Return r.ReadToEnd
     End Function
 
     Public Function Download(ByVal url As String, ByVal referer As String, ByVal cookies As System.Net.CookieContainer, ByVal post As String) As String
@@ -37,8 +36,7 @@ Module modDownloader
         End If
         Dim res As Net.HttpWebResponse = req.GetResponse
         Dim r As New IO.StreamReader(res.GetResponseStream, System.Text.Encoding.Default)
-        Dim ret As String = r.ReadToEnd
-        Return ret
+        Return r.ReadToEnd
     End Function
 
 End Module

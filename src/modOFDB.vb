@@ -179,7 +179,7 @@ Module modOFDB
         Position = InStr(Download, "Erscheinungsjahr:")
         StartLoc = GetXMLTag(Download, "b", "", "", 0, Position, 0)
         Value = GetXMLTag(StartLoc, "a", "", "", 0, 0, 0)
-        tmpMovie.Year = (ReplaceUml(IIf(Value <> "", Value, StartLoc)))
+        tmpMovie.Year = ReplaceUml(IIf(Value <> "", Value, StartLoc))
 
 
         'Get the Director
@@ -194,7 +194,6 @@ Module modOFDB
         Position = InStr(Download, "Darsteller:")
         StartLoc = GetXMLTag(Download, "b", "", "", 0, Position, 0)
         Value = GetXMLTag(StartLoc, "a", "*", "", 0, 0, 0)
-        Value2 = ""
         Counter = 0
         Do While Value IsNot Nothing
             If tmpMovie.Actors Is Nothing Then ReDim tmpMovie.Actors(0)
@@ -211,7 +210,6 @@ Module modOFDB
         Position = InStr(Download, "Genre(s):")
         StartLoc = GetXMLTag(Download, "b", "", "", 0, Position, 0)
         Value = GetXMLTag(StartLoc, "a", "*", "", 0, 0, 0)
-        Value2 = ""
         Counter = 0
         Do While Value IsNot Nothing
             If tmpMovie.Genres Is Nothing Then ReDim tmpMovie.Genres(0)
