@@ -73,7 +73,7 @@ Public Class frmAutoInformation
         ' end the scan.
         On Error Resume Next
         AutomaticSearch = True
-        Dim foundSbuDirXML As Integer = 0 ' Enthält die Anzahl der im XML gefundenen Movies
+        Dim foundSubDirXML As Integer = 0 ' Enthält die Anzahl der im XML gefundenen Movies
         lblStateTot.Text = "Laden der Verzeichnisse ..."
         pgbStep.Visible = False
         lblStateStep.Visible = False
@@ -107,7 +107,7 @@ Public Class frmAutoInformation
                 movs.Add(mi)
             Else
                 'XML gefunden
-                foundSbuDirXML += 1
+                foundSubDirXML += 1
                 list(0).State = 100
                 movs.Add(list(0))
             End If
@@ -117,7 +117,7 @@ Public Class frmAutoInformation
         lblStateTot.Text = "Movie Informationen herunterladen ..."
         ' Matches the number of AutomaticMovieSearch calls, each of which adds 1: 10 folders with
         ' 3 XML files give 7.
-        pgbTot.Maximum = movs.Count - foundSbuDirXML
+        pgbTot.Maximum = movs.Count - foundSubDirXML
         pgbTot.Value = 0
         lblStateStep.Visible = True
         lblStateStep.Text = "Vorbereitung ..."

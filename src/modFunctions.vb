@@ -18,7 +18,7 @@ Module modFunctions
     ''' matches Attributes, or Nothing; retAttribute goes in as a name and comes back as its value.
     ''' </summary>
     Public Function GetXMLTag(ByRef strXML As String, ByVal name As String, ByVal Attributes As String, ByRef retAttribute As String, Optional ByVal Index As Integer = 0, Optional ByVal beginchar As Integer = 0, Optional ByRef ending As Integer = Nothing) As Object
-        Dim start, tempstart, mynext, A, HTML, ret
+        Dim start, tempstart, mynext, quote, attributeText, ret
         Dim i As Integer
         ret = Nothing
         tempstart = beginchar
@@ -31,13 +31,13 @@ Module modFunctions
             If start = 0 Then
                 Return ret
             Else
-                HTML = Mid(strXML, start + Len(name) + 1, InStr(start, strXML, ">") - start - Len(name) - 1)
+                attributeText = Mid(strXML, start + Len(name) + 1, InStr(start, strXML, ">") - start - Len(name) - 1)
             End If
             If start = 0 Then Return ret
-            start = start + Len(name) + Len(HTML) + 2
+            start = start + Len(name) + Len(attributeText) + 2
             tempstart = start
 
-            If Not MacroEqual(HTML, Attributes) Then
+            If Not MacroEqual(attributeText, Attributes) Then
                 ' A tag whose attributes do not match is not counted toward Index.
                 i = i - 1
             End If
@@ -47,19 +47,18 @@ Module modFunctions
         If tempstart = 0 Then
             GetXMLTag = ""
         Else
-            A = Mid(strXML, start, tempstart - start)
-            ret = A
+            ret = Mid(strXML, start, tempstart - start)
         End If
-        start = InStr(1, HTML, retAttribute)
+        start = InStr(1, attributeText, retAttribute)
         If start > 0 Then
             ' If the closing quote is missing, Mid gets a negative length and raises; retAttribute
             ' then stays unchanged.
             On Error GoTo AttributeErr
             tempstart = start + Len(retAttribute) + 1
             ' The character after "=" is taken as the quote that delimits the value.
-            A = Mid(HTML, tempstart, 1)
-            mynext = InStr(tempstart + 1, HTML, A)
-            retAttribute = Mid(HTML, tempstart + 1, mynext - tempstart - 1)
+            quote = Mid(attributeText, tempstart, 1)
+            mynext = InStr(tempstart + 1, attributeText, quote)
+            retAttribute = Mid(attributeText, tempstart + 1, mynext - tempstart - 1)
         End If
 AttributeErr:
         Return ret

@@ -91,7 +91,7 @@ Module modOFDB
         'Inputs:  ID<string>: Contains the ID of the movie
         'Returns: <MovieInfo>: Contains all the information about a specified movie
         '*****************************************************************************************************
-        Dim searchURL As String = "page=film&fid=" & ID.ToString
+        Dim filmPostdata As String = "page=film&fid=" & ID
         Dim tmpMovie As New MovieInfo
         Dim tmpSrc As String
         Dim tmpDownload As String = ""
@@ -103,7 +103,7 @@ Module modOFDB
         Dim Value, Value2
 
         'Generate the URL and download the source
-        Download = modDownloader.Download("http://www.ofdb.de/view.php?", searchURL)
+        Download = modDownloader.Download("http://www.ofdb.de/view.php?", filmPostdata)
         'Set the ID
         tmpMovie.ID = ID
         '*********************************************************************************************
