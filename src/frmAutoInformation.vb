@@ -60,7 +60,7 @@ Public Class frmAutoInformation
                 ' The item key is the full path, which the next line and ListView1_DoubleClick use
                 ' to find the row and the movie again. The text is the part after the last
                 ' path separator: "D:\Filme\Alien" shows "Alien".
-                ListView1.Items.Add(mov.Path, Strings.Right(mov.Path, Len(mov.Path) - InStrRev(mov.Path, IO.Path.DirectorySeparatorChar)), "")
+                ListView1.Items.Add(mov.Path, IO.Path.GetFileName(mov.Path), "")
                 ListView1.Items(mov.Path).SubItems.Add(mov.Path)
             End If
         Next
@@ -157,14 +157,14 @@ Public Class frmAutoInformation
     Function AutomaticMovieSearch(ByRef mov As MovieInfo) As Boolean
         Dim state As Boolean = True 'Gibt True zurüch, wenn es eindeutig ist.
 
-        lblStateTot.Text = "Movie Informationen herunterladen ... [" & Strings.Right(mov.Path, Len(mov.Path) - InStrRev(mov.Path, IO.Path.DirectorySeparatorChar)) & "]"
+        Dim path As String = IO.Path.GetFileName(mov.Path)
+        lblStateTot.Text = "Movie Informationen herunterladen ... [" & path & "]"
 
         pgbTot.Value += 1
         pgbStep.Value = 1
         lblStateStep.Text = "Vorbereitung ..."
         Application.DoEvents()
 
-        Dim path As String = Strings.Right(mov.Path, Len(mov.Path) - InStrRev(mov.Path, IO.Path.DirectorySeparatorChar))
         Dim Search As String = prepareSearch(path)
 
         pgbStep.Value = 2
@@ -624,7 +624,7 @@ SaveFailed:
 
             ' Vorhyrgesuchten Such string benutzen
 
-            Dim tmpName As Object = Strings.Right(res.Path, Len(res.Path) - InStrRev(res.Path, IO.Path.DirectorySeparatorChar))
+            Dim tmpName As Object = IO.Path.GetFileName(res.Path)
             f.TextBox2.Text = prepareSearch(tmpName)
             f.Button1.Enabled = False
             ' Only an OK result removes the row. After the last row the wizard closes.
